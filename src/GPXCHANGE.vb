@@ -1,7 +1,7 @@
 Imports System.Threading
 Imports System.Xml
 ''' <summary>
-''' Converts one file per call on a background thread; flagBusy is set while the conversion runs.
+''' Converts one file per call on a background thread; flagBusy is set while the conversion runs, and errorMessage tells of a failure.
 ''' </summary>
 Public Class GPXCHANGE
 
@@ -9,30 +9,39 @@ Public Class GPXCHANGE
     Private outputFileName As String
     Private changeMode As Integer
     Public flagBusy As Boolean = False
+    ' Nothing after a successful conversion; else why it failed.
+    Public errorMessage As String = Nothing
     Public threadSub As Thread = Nothing
 
     Public Sub GPXChange(inFile As String, outFile As String, mode As Integer)
         inpuFileName = inFile
         outputFileName = outFile
         changeMode = mode
+        errorMessage = Nothing
+        ' Set before the thread starts, so that the form's timer never sees it clear too early.
+        flagBusy = True
         threadSub = New Thread(AddressOf GPXChangeTh)
         threadSub.IsBackground = True
         threadSub.Start()
 
     End Sub
     Private Sub GPXChangeTh()
-        flagBusy = True
-        Dim xDoc As XmlDocument = New XmlDocument
-        ' With no resolver, Load fetches no external DTD or entity.
-        xDoc.XmlResolver = Nothing
-        xDoc.Load(inpuFileName)
-        Dim rootNode As XmlNode = xDoc.DocumentElement
-        checkNode(rootNode)
-        xDoc.Save(outputFileName)
+        Try
+            Dim xDoc As XmlDocument = New XmlDocument
+            ' With no resolver, Load fetches no external DTD or entity.
+            xDoc.XmlResolver = Nothing
+            xDoc.Load(inpuFileName)
+            Dim rootNode As XmlNode = xDoc.DocumentElement
+            checkNode(rootNode)
+            xDoc.Save(outputFileName)
+        Catch ex As Exception
+            errorMessage = ex.Message
+        End Try
         flagBusy = False
     End Sub
     Private Sub checkNode(parentNode As XmlNode)
-        For Each childNode As XmlNode In parentNode.ChildNodes
+        ' A copy of the list, so that removing an "ele" does not end the loop early.
+        For Each childNode As XmlNode In parentNode.ChildNodes.Cast(Of XmlNode).ToList()
             If childNode.Name = "ele" Then
                 ' Mode 0 writes zero; any other mode removes the "ele" element.
                 If changeMode = 0 Then

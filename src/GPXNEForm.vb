@@ -70,7 +70,11 @@ Public Class GPXNEForm
             ThTimer.Stop()
             Exec.Enabled = True
             Me.Cursor = Cursors.Default
-            MessageBox.Show("変換を完了しました。")
+            If gpx.errorMessage Is Nothing Then
+                MessageBox.Show("変換を完了しました。")
+            Else
+                MessageBox.Show("変換できませんでした。" + vbCrLf + gpx.errorMessage)
+            End If
         End If
     End Sub
 End Class

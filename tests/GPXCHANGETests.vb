@@ -16,6 +16,7 @@ Public Class GPXCHANGETests
         gpx.GPXChange(inFile, outFile, mode)
         gpx.threadSub.Join()
         Assert.False(gpx.flagBusy)
+        Assert.Null(gpx.errorMessage)
         Dim doc As New XmlDocument
         doc.Load(outFile)
         File.Delete(inFile)
@@ -50,5 +51,26 @@ Public Class GPXCHANGETests
         Dim doc = Convert(1)
         Assert.Equal(0, doc.SelectNodes("//ele").Count)
         AssertNamesAndTimes(doc)
+    End Sub
+
+    ' A broken file ends the job with an error instead of ending the program; the next job starts clean.
+    <Fact>
+    Public Sub BrokenInputIsReportedAndWritesNothing()
+        Dim inFile = Path.GetTempFileName()
+        Dim outFile = inFile + ".out"
+        File.WriteAllText(inFile, "<gpx><trk><name>Run</name>")
+        Dim gpx As New GPXCHANGE
+        gpx.GPXChange(inFile, outFile, 0)
+        gpx.threadSub.Join()
+        Assert.False(gpx.flagBusy)
+        Assert.NotNull(gpx.errorMessage)
+        Assert.False(File.Exists(outFile))
+        File.WriteAllText(inFile, Track)
+        gpx.GPXChange(inFile, outFile, 0)
+        gpx.threadSub.Join()
+        Assert.Null(gpx.errorMessage)
+        Assert.True(File.Exists(outFile))
+        File.Delete(inFile)
+        File.Delete(outFile)
     End Sub
 End Class
