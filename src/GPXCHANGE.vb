@@ -5,7 +5,7 @@ Imports System.Xml
 ''' </summary>
 Public Class GPXCHANGE
 
-    Private inpuFileName As String
+    Private inputFileName As String
     Private outputFileName As String
     Private changeMode As Integer
     Public flagBusy As Boolean = False
@@ -14,7 +14,7 @@ Public Class GPXCHANGE
     Public threadSub As Thread = Nothing
 
     Public Sub GPXChange(inFile As String, outFile As String, mode As Integer)
-        inpuFileName = inFile
+        inputFileName = inFile
         outputFileName = outFile
         changeMode = mode
         errorMessage = Nothing
@@ -30,7 +30,7 @@ Public Class GPXCHANGE
             Dim xDoc As XmlDocument = New XmlDocument
             ' With no resolver, Load fetches no external DTD or entity.
             xDoc.XmlResolver = Nothing
-            xDoc.Load(inpuFileName)
+            xDoc.Load(inputFileName)
             Dim rootNode As XmlNode = xDoc.DocumentElement
             checkNode(rootNode)
             xDoc.Save(outputFileName)
