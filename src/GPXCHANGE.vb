@@ -31,8 +31,7 @@ Public Class GPXCHANGE
             ' With no resolver, Load fetches no external DTD or entity.
             xDoc.XmlResolver = Nothing
             xDoc.Load(inputFileName)
-            Dim rootNode As XmlNode = xDoc.DocumentElement
-            checkNode(rootNode)
+            checkNode(xDoc.DocumentElement)
             xDoc.Save(outputFileName)
         Catch ex As Exception
             errorMessage = ex.Message

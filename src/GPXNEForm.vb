@@ -24,8 +24,7 @@ Public Class GPXNEForm
             InputFileName.Text = ofd.FileName
             ' Drops the last four characters, assuming ".gpx", e.g. "track.gpx" gives
             ' "trackNE.gpx".
-            Dim newFileName As String = Strings.Left(ofd.FileName, ofd.FileName.Length - 4) + "NE.gpx"
-            OutputFileName.Text = newFileName
+            OutputFileName.Text = Strings.Left(ofd.FileName, ofd.FileName.Length - 4) + "NE.gpx"
         End If
 
     End Sub
